@@ -437,8 +437,8 @@ Public Class HackoMatic3
         hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
         Dim sna As Array
         sna = hklm.GetSubKeyNames
-        ' The settings key is found by the product name under HKLM\Software.
-        Dim sIdx As Integer = Array.BinarySearch(sna, System.Windows.Forms.Application.ProductName)
+        ' The settings key is found by the product name under HKLM\Software, in any case.
+        Dim sIdx As Integer = Array.FindIndex(CType(sna, String()), Function(n) String.Equals(n, System.Windows.Forms.Application.ProductName, StringComparison.OrdinalIgnoreCase))
         If sIdx < 0 Then had = False
         Return had
     End Function
