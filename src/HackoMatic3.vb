@@ -223,7 +223,7 @@ Public Class HackoMatic3
         lblLoading.Text = "Setting up grid"
         StatBar.Refresh()
         ' Rows are reused between opens. They are only added or removed to reach one row per byte.
-        If dgv.Rows.Count < totalbytes - 1 Then
+        If dgv.Rows.Count < totalbytes Then
             dgv.Rows.Add(totalbytes - dgv.Rows.Count)
         End If
         If dgv.Rows.Count > totalbytes Then
