@@ -1,0 +1,140 @@
+' One test a job of the main window, past the file dialogs and message boxes that block a test.
+Public Class JobTests
+
+    <Fact>
+    Public Sub ReloadFillsTheGridWithTheFileOnDisk()
+        Dim window = OpenFile(0, 0)
+        File.WriteAllBytes(FileName, {&HA5, &H3C})
+
+        window.ReloadToolStripMenuItem.PerformClick()
+
+        Assert.Equal(2, window.dgv.Rows.Count)
+        Assert.Equal({"1", "0", "1", "0", "0", "1", "0", "1"}, Enumerable.Range(0, 8).Select(Function(c) window.dgv(c, 0).Tag))
+        Assert.Equal("10100101", window.dgv(8, 0).Value)
+        Assert.Equal("3C", window.dgv(9, 1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheEditedBytesToTheFile()
+        Dim window = OpenFile(1, 2, 3)
+        window.dgv(9, 1).Value = "FF"
+
+        window.MenuFileSave.PerformClick()
+
+        Assert.Equal(New Byte() {1, &HFF, 3}, File.ReadAllBytes(FileName))
+    End Sub
+
+    <Fact>
+    Public Sub ClickingAPixelTogglesItsBit()
+        Dim window = OpenFile(&H1)
+        window.MenuEditBW.Checked = True
+
+        Raise(window.dgv, "OnCellMouseClick", LeftClick(0, 0))
+
+        Assert.Equal(&H81, Bin(0))
+        Assert.Equal("10000001", window.dgv(8, 0).Value)
+        Assert.Equal("81", window.dgv(9, 0).Value)
+        Assert.Equal(Color.Black, window.dgv(0, 0).Style.BackColor)
+
+        Raise(window.dgv, "OnCellMouseClick", LeftClick(0, 0))
+
+        Assert.Equal(&H1, Bin(0))
+        Assert.Equal(Color.White, window.dgv(0, 0).Style.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub TypedAndPastedCodesSetTheByte()
+        Dim window = OpenFile(0)
+        window.MenuEditBW.Checked = True
+
+        Type(window.dgv, 8, 0, "00000011")
+        Assert.Equal("03", window.dgv(9, 0).Value)
+        Assert.Equal(3, Bin(0))
+        Assert.Equal(Color.Black, window.dgv(7, 0).Style.BackColor)
+
+        Type(window.dgv, 9, 0, "C0")
+        Assert.Equal("11000000", window.dgv(8, 0).Value)
+        Assert.Equal(&HC0, Bin(0))
+        Assert.Equal(Color.White, window.dgv(7, 0).Style.BackColor)
+
+        Clipboard.SetText("42")
+        Raise(window.dgv, "OnCellMouseDoubleClick", LeftClick(9, 0))
+        Assert.Equal("01000010", window.dgv(8, 0).Value)
+        Assert.Equal(&H42, Bin(0))
+    End Sub
+
+    <Fact>
+    Public Sub CopyAndPasteCarryACellValue()
+        Dim window = OpenFile(&HA5, 0)
+        window.dgv.CurrentCell = window.dgv(9, 0)
+
+        window.MenuEditCopy.PerformClick()
+        Assert.Equal("A5", Clipboard.GetText())
+
+        window.dgv.CurrentCell = window.dgv(9, 1)
+        window.MenuEditPaste.PerformClick()
+        Assert.Equal(&HA5, Bin(1))
+        Assert.Equal("10100101", window.dgv(8, 1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub DisplayBWSwitchesBetweenBlackAndThePaletteColour()
+        Dim window = OpenFile(&H1A)
+        window.MenuEditBW.Checked = True
+
+        window.MenuEditBW.PerformClick()
+        Assert.Equal(GetColorfromCode(&H1A, tvType), window.dgv(3, 0).Style.BackColor)
+        Assert.Equal(Color.White, window.dgv(0, 0).Style.BackColor)
+
+        window.MenuEditBW.PerformClick()
+        Assert.Equal(Color.Black, window.dgv(3, 0).Style.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub ThePaletteCopiesACodeAndRecoloursTheGrid()
+        Dim window = OpenFile(&H1A)
+        window.MenuEditBW.Checked = False
+        window.MenuEditTIANTSC.PerformClick()
+        Dim chart = DirectCast(window.OwnedForms.Single(), Palette)
+        Try
+            chart.dgv.CurrentCell = chart.dgv(10, 1)
+            Raise(chart.dgv, "OnCellClick", New DataGridViewCellEventArgs(10, 1))
+            Assert.Equal("A1", Clipboard.GetText())
+            Assert.Equal("A1", chart.lblCode.Text)
+
+            chart.MenuTV.SelectedItem = If(tvType = "NTSC", "PAL", "NTSC")
+
+            Assert.Equal(GetColorfromCode(&HA1, tvType), chart.dgv(10, 1).Style.BackColor)
+            Assert.Equal(GetColorfromCode(&H1A, tvType), window.dgv(3, 0).Style.BackColor)
+        Finally
+            chart.Close()
+        End Try
+        Assert.False(b_TIA)
+    End Sub
+
+    <Fact>
+    Public Sub FlipReversesTheBytesAndFlipsBack()
+        Dim window = OpenFile(1, 2, 3)
+
+        window.MenuEditFlip.PerformClick()
+        Assert.Equal(New Byte() {3, 2, 1}, Bin)
+        Assert.Equal("03", window.dgv(9, 0).Value)
+
+        window.MenuEditFlip.PerformClick()
+        Assert.Equal(New Byte() {1, 2, 3}, Bin)
+        Assert.Equal("01", window.dgv(9, 0).Value)
+        Assert.False(window.MenuEditFlip.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub SearchGoesToTheNextRowHoldingTheByte()
+        Dim window = OpenFile(&H22, &H11, &H22, &H11)
+        window.dgv.CurrentCell = window.dgv(9, 1)
+        window.txtSearch.Text = "11"
+
+        window.MenuSearch.PerformClick()
+
+        Assert.Equal(3, window.dgv.CurrentCell.RowIndex)
+    End Sub
+
+End Class
