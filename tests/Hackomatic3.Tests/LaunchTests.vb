@@ -23,6 +23,7 @@ Public Class LaunchTests
             Assert.Contains(vbTab & "2048 bytes", line)
         Finally
             Environment.CurrentDirectory = before
+            Directory.Delete(folder, True)
         End Try
     End Sub
 
