@@ -1,7 +1,6 @@
 ' A stand-in for an Atari 2600 emulator, for trying Emulate > Launch: it runs no cartridge.
 ' It reads the file named by its argument and appends one line to emulator.log in its working
 ' folder: the path it was given, the working folder and the file's size in bytes.
-Imports System.IO
 
 Module Emulator
     Function Main(ByVal args() As String) As Integer

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Reaches the main window as the program makes it, past the file dialogs that a test cannot drive.
 Friend Module Fixture
 

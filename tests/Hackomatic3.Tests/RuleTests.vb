@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The rules that the jobs rest on.
 Public Class RuleTests
 
