@@ -54,6 +54,8 @@ Public Class HackoMatic3
         End If
         GetRegistrySettings()
         Me.SetScrollState(1, True)
+        ' Mono sizes a menu text box by its text: the empty search box keeps its designed width.
+        txtSearch.TextBox.MinimumSize = txtSearch.Size
         tvType = "NTSC"
         SetupArrays()
         b_loaded = True

@@ -31,6 +31,8 @@ Public Class Palette
             dgv.Rows(rowIndex).Height = 24
         Next rowIndex
         dgv.RowHeadersWidth = 60
+        ' Mono has already shrunk the empty swatch to its text's width: it gets its designed width.
+        lblColor.TextBox.MinimumSize = New Size(40, 0)
 
         ' init. colors
         SetColors(tvType)

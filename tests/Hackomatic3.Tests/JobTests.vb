@@ -101,6 +101,8 @@ Public Class JobTests
             Raise(chart.dgv, "OnCellClick", New DataGridViewCellEventArgs(10, 1))
             Assert.Equal("A1", Clipboard.GetText())
             Assert.Equal("A1", chart.lblCode.Text)
+            Assert.Equal(40, chart.lblColor.Width)
+            Assert.Equal(chart.dgv(10, 1).Style.BackColor, chart.lblColor.BackColor)
 
             chart.MenuTV.SelectedItem = If(tvType = "NTSC", "PAL", "NTSC")
 
@@ -135,6 +137,7 @@ Public Class JobTests
         window.MenuSearch.PerformClick()
 
         Assert.Equal(3, window.dgv.CurrentCell.RowIndex)
+        Assert.Equal(40, window.txtSearch.Width)
     End Sub
 
 End Class
