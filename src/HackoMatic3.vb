@@ -134,6 +134,8 @@ Public Class HackoMatic3
 #End Region
 #Region "Edit Menu Handling"
     Private Sub MenuEditPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditPaste.Click
+        ' Mono writes an open editor's old text back when the cell is left.
+        dgv.EndEdit()
         dgv.CurrentCell.Value = Clipboard.GetData(DataFormats.StringFormat)
     End Sub
 
@@ -349,6 +351,7 @@ Public Class HackoMatic3
     End Sub
     Private Sub dgv_CellMouseDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dgv.CellMouseDoubleClick
         If e.ColumnIndex = 9 And e.RowIndex > -1 Then
+            dgv.EndEdit()
             ' A pasted value goes through the same two-character check in CellValueChanged.
             dgv.Item(e.ColumnIndex, e.RowIndex).Value = Clipboard.GetText
         End If

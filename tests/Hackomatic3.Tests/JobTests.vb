@@ -57,8 +57,12 @@ Public Class JobTests
         Assert.Equal(&HC0, Bin(0))
         Assert.Equal(Color.White, window.dgv(7, 0).Style.BackColor)
 
+        ' A double-click opens the cell's editor first; leaving the cell must keep the paste.
         Clipboard.SetText("42")
+        window.dgv.CurrentCell = window.dgv(9, 0)
+        window.dgv.BeginEdit(True)
         Raise(window.dgv, "OnCellMouseDoubleClick", LeftClick(9, 0))
+        window.dgv.CurrentCell = window.dgv(8, 0)
         Assert.Equal("01000010", window.dgv(8, 0).Value)
         Assert.Equal(&H42, Bin(0))
     End Sub
@@ -72,7 +76,9 @@ Public Class JobTests
         Assert.Equal("A5", Clipboard.GetText())
 
         window.dgv.CurrentCell = window.dgv(9, 1)
+        window.dgv.BeginEdit(True)
         window.MenuEditPaste.PerformClick()
+        window.dgv.CurrentCell = window.dgv(9, 0)
         Assert.Equal(&HA5, Bin(1))
         Assert.Equal("10100101", window.dgv(8, 1).Value)
     End Sub
