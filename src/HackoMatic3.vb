@@ -280,6 +280,8 @@ Public Class HackoMatic3
         ProgressBar1.Visible = False
         lblLoading.Visible = False
         dgv.Show()
+        ' Mono does not repaint a cell whose style alone changed.
+        dgv.Refresh()
         lblAddress.Visible = True
         b_loaded = True
     End Sub
