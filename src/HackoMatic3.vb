@@ -282,6 +282,8 @@ Public Class HackoMatic3
         dgv.Show()
         ' Mono does not repaint a cell whose style alone changed.
         dgv.Refresh()
+        ' Mono keeps an open editor's old text; it takes the rebuilt value here.
+        dgv.RefreshEdit()
         lblAddress.Visible = True
         b_loaded = True
     End Sub

@@ -127,8 +127,12 @@ Public Class JobTests
         window.MenuEditFlip.PerformClick()
         Assert.Equal(New Byte() {3, 2, 1}, Bin)
         Assert.Equal("03", window.dgv(9, 0).Value)
+        ' The shortcut opens the current code cell's editor under Mono.
+        window.dgv.CurrentCell = window.dgv(9, 0)
+        window.dgv.BeginEdit(True)
 
         window.MenuEditFlip.PerformClick()
+        window.dgv.CurrentCell = window.dgv(8, 1)
         Assert.Equal(New Byte() {1, 2, 3}, Bin)
         Assert.Equal("01", window.dgv(9, 0).Value)
         Assert.False(window.MenuEditFlip.Checked)
