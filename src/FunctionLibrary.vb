@@ -114,7 +114,7 @@ Module FunctionLibrary
     Public Function LShift(ByVal Value As Long, ByVal Shift As Integer) As Long
         ' Refills the OnBits masks read below on every call.
         MakeOnBits()
-        If ((Value And (2 ^ (31 - Shift))) <> 0) Then
+        If ((Value And (2 ^ (31 - Shift))) = 0) Then
             Return ((Value And OnBits(31 - (Shift))) * (2 ^ Shift))
         Else
             Return ((Value And OnBits(31 - (Shift + 1))) * (2 ^ Shift) Or &H80000000)

@@ -22,6 +22,12 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub LeftShiftSetsTheSignBitFromBitThirtyAlone()
+        Assert.Equal(2L, LShift(1, 1))
+        Assert.Equal(CLng(&H80000002), LShift(&H40000001, 1))
+    End Sub
+
+    <Fact>
     Public Sub AnEditOfTheWrongLengthPutsTheOldValueBack()
         Dim window = OpenFile(&HA5)
 
