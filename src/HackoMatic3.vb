@@ -64,14 +64,15 @@ Public Class HackoMatic3
 #Region "File Menu Handling"
     Private Sub MenuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileOpen.Click
         If OpenDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            FileName = OpenDialog.FileName
-            FileSize = New FileInfo(FileName).Length
-            ' Larger files are rejected. FileSize = -1 makes BuildGrid return at once.
-            If FileSize > 65536 Then
+            ' Larger files are rejected; the open file keeps its name, size and bytes.
+            If New FileInfo(OpenDialog.FileName).Length > 65536 Then
                 MessageBox.Show("File is too large!")
-                FileSize = -1
             Else
+                FileName = OpenDialog.FileName
+                FileSize = New FileInfo(FileName).Length
                 Bin = File.ReadAllBytes(FileName)
+                ' The new bytes are not flipped.
+                MenuEditFlip.Checked = False
                 OpenDialog.Title = TITLE
                 StatBar.Items(0).Text = FileSize.ToString & " bytes"
                 ' This is only a warning; a file of any other size is still loaded.
@@ -318,6 +319,8 @@ Public Class HackoMatic3
 
     Private Sub ReloadToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ReloadToolStripMenuItem.Click
         Bin = IO.File.ReadAllBytes(FileName)
+        ' The bytes from disk are not flipped.
+        MenuEditFlip.Checked = False
         BuildGrid(FileSize)
     End Sub
 #Region "DataGridView Handling"

@@ -30,6 +30,27 @@ Friend Module Fixture
         Return window
     End Function
 
+    ' Runs an action and answers the windows that it opens over the main one, as a user would: a
+    ' file dialog takes this file's name and Open, a message box OK.
+    Sub Answering(name As String, action As Action)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        Dim controls = dialog.Controls.Cast(Of Control)()
+                                        For Each box In controls.OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                            box.Text = name
+                                        Next
+                                        controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "OK").PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Dispose()
+        End Try
+    End Sub
+
     ' Types text into a grid cell and leaves the cell, which validates and commits it.
     Sub Type(grid As DataGridView, column As Integer, row As Integer, text As String)
         grid.CurrentCell = grid(column, row)

@@ -2,12 +2,36 @@
 Public Class JobTests
 
     <Fact>
+    Public Sub OpenFillsTheGridAndKeepsTheOpenFileWhenTheNextIsTooLarge()
+        Dim window = OpenFile(0)
+        window.MenuEditFlip.PerformClick()
+        Dim name = Path.GetTempFileName()
+        File.WriteAllBytes(name, {&HA5, &H3C})
+
+        Answering(name, AddressOf window.MenuFileOpen.PerformClick)
+        Assert.Equal("2 bytes", window.StatBar.Items(0).Text)
+        Assert.Equal("3C", window.dgv(9, 1).Value)
+        Assert.False(window.MenuEditFlip.Checked)
+
+        Dim large = Path.GetTempFileName()
+        File.WriteAllBytes(large, New Byte(MaxFileSize) {})
+        Answering(large, AddressOf window.MenuFileOpen.PerformClick)
+        window.MenuFileSave.PerformClick()
+
+        Assert.Equal(name, FileName)
+        Assert.Equal(New Byte() {&HA5, &H3C}, File.ReadAllBytes(name))
+        Assert.Equal(MaxFileSize + 1, New FileInfo(large).Length)
+    End Sub
+
+    <Fact>
     Public Sub ReloadFillsTheGridWithTheFileOnDisk()
         Dim window = OpenFile(0, 0)
+        window.MenuEditFlip.PerformClick()
         File.WriteAllBytes(FileName, {&HA5, &H3C})
 
         window.ReloadToolStripMenuItem.PerformClick()
 
+        Assert.False(window.MenuEditFlip.Checked)
         Assert.Equal(2, window.dgv.Rows.Count)
         Assert.Equal({"1", "0", "1", "0", "0", "1", "0", "1"}, Enumerable.Range(0, 8).Select(Function(c) window.dgv(c, 0).Tag))
         Assert.Equal("10100101", window.dgv(8, 0).Value)
