@@ -137,11 +137,14 @@ Public Class HackoMatic3
     Private Sub MenuEditPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditPaste.Click
         ' Mono writes an open editor's old text back when the cell is left.
         dgv.EndEdit()
-        dgv.CurrentCell.Value = Clipboard.GetData(DataFormats.StringFormat)
+        ' A wrong value gets this cell's own value back, as in a double-click paste.
+        prevValue = CStr(dgv.CurrentCell.Value)
+        dgv.CurrentCell.Value = Clipboard.GetText
     End Sub
 
     Private Sub MenuEditCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditCopy.Click
-        Clipboard.SetText(dgv.CurrentCell.Value.ToString)
+        ' Pixel cells hold no value to copy.
+        If dgv.CurrentCell.Value IsNot Nothing Then Clipboard.SetText(dgv.CurrentCell.Value.ToString)
     End Sub
     Private Sub Flip()
         ' This reverses the order of the bytes, so the last byte becomes row 0. The bits inside
@@ -359,13 +362,15 @@ Public Class HackoMatic3
     Private Sub dgv_CellMouseDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dgv.CellMouseDoubleClick
         If e.ColumnIndex = 9 And e.RowIndex > -1 Then
             dgv.EndEdit()
-            ' A pasted value goes through the same two-character check in CellValueChanged.
+            ' A pasted value goes through the same two-character check in CellValueChanged, and a
+            ' wrong one gets this cell's own value back.
+            prevValue = dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString
             dgv.Item(e.ColumnIndex, e.RowIndex).Value = Clipboard.GetText
         End If
     End Sub
     ''' <summary>
     ''' This keeps the cell's value from before the edit is committed. CellValueChanged puts it back
-    ''' when the new text has the wrong length.
+    ''' when the new text has the wrong length or is not hex.
     ''' </summary>
     Private Sub dgv_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgv.CellValidating
         Select Case e.ColumnIndex
@@ -392,13 +397,12 @@ Public Class HackoMatic3
                     Return
                 End If
             Case 9 'hex code change
-                If dgv.Item(9, e.RowIndex).Value.ToString.Length = 2 Then
-                    Dim myNum As Integer
+                Dim myNum As Integer
+                If dgv.Item(9, e.RowIndex).Value.ToString.Length = 2 AndAlso Integer.TryParse(dgv.Item(9, e.RowIndex).Value, System.Globalization.NumberStyles.HexNumber, Nothing, myNum) Then
                     b_loaded = False
-                    myNum = Integer.Parse(dgv.Item(9, e.RowIndex).Value, System.Globalization.NumberStyles.HexNumber)
                     dgv.Item(8, e.RowIndex).Value = FunctionLibrary.ConvertNumbertoBinary(myNum)
                 Else
-                    'Not the right length
+                    'Not the right length, or not hex
                     dgv.Item(9, e.RowIndex).Value = prevValue
                     Return
                 End If

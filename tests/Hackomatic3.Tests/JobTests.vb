@@ -68,7 +68,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub TypedAndPastedCodesSetTheByte()
-        Dim window = OpenFile(0)
+        Dim window = OpenFile(0, &H11)
         window.MenuEditBW.Checked = True
 
         Type(window.dgv, 8, 0, "00000011")
@@ -89,13 +89,27 @@ Public Class JobTests
         window.dgv.CurrentCell = window.dgv(8, 0)
         Assert.Equal("01000010", window.dgv(8, 0).Value)
         Assert.Equal(&H42, Bin(0))
+
+        ' A wrong paste puts back the value of its own cell.
+        Clipboard.SetText("ABC")
+        window.dgv.CurrentCell = window.dgv(9, 1)
+        Raise(window.dgv, "OnCellMouseDoubleClick", LeftClick(9, 1))
+        Assert.Equal("11", window.dgv(9, 1).Value)
+        Assert.Equal(&H11, Bin(1))
     End Sub
 
     <Fact>
     Public Sub CopyAndPasteCarryACellValue()
         Dim window = OpenFile(&HA5, 0)
-        window.dgv.CurrentCell = window.dgv(9, 0)
+        ' A pixel cell has no value to copy, and with no text to paste a code cell keeps its own.
+        Clipboard.Clear()
+        window.dgv.CurrentCell = window.dgv(0, 0)
+        window.MenuEditCopy.PerformClick()
+        window.dgv.CurrentCell = window.dgv(9, 1)
+        window.MenuEditPaste.PerformClick()
+        Assert.Equal("00", window.dgv(9, 1).Value)
 
+        window.dgv.CurrentCell = window.dgv(9, 0)
         window.MenuEditCopy.PerformClick()
         Assert.Equal("A5", Clipboard.GetText())
 

@@ -28,10 +28,12 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub AnEditOfTheWrongLengthPutsTheOldValueBack()
+    Public Sub AnEditOfTheWrongLengthOrNotHexPutsTheOldValueBack()
         Dim window = OpenFile(&HA5)
 
         Type(window.dgv, 9, 0, "ABC")
+        Assert.Equal("A5", window.dgv(9, 0).Value)
+        Type(window.dgv, 9, 0, "ZZ")
         Assert.Equal("A5", window.dgv(9, 0).Value)
         Type(window.dgv, 8, 0, "101")
         Assert.Equal("10100101", window.dgv(8, 0).Value)
