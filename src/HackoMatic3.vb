@@ -302,11 +302,13 @@ Public Class HackoMatic3
         End If
     End Sub
     ''' <summary>
-    ''' Only the first two characters are used; the text box is limited to two. The search starts on
-    ''' the row after the current one, except at row 0, which is itself searched.
+    ''' Only the first two characters are used; the text box is limited to two. Text that is no hex
+    ''' number, such as an empty box, finds nothing. The search starts on the row after the current
+    ''' one, except at row 0, which is itself searched.
     ''' </summary>
     Private Function Search(ByVal input As String) As Integer
-        input = input.Substring(0, 2)
+        input = Strings.Left(input, 2)
+        If Not Integer.TryParse(input, System.Globalization.NumberStyles.HexNumber, Nothing, 0) Then Return -1
         input = HextoNum(input)
         Dim mycellrowindex As Integer = dgv.CurrentCell.RowIndex
         If mycellrowindex <> 0 Then mycellrowindex = mycellrowindex + 1

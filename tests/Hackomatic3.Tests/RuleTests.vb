@@ -70,6 +70,8 @@ Public Class RuleTests
         Assert.Equal(0, search("11"))
         window.dgv.CurrentCell = window.dgv(9, 1)
         Assert.Equal(2, search("00"))
+        Assert.Equal(2, search("0"))
+        Assert.Equal(-1, search(""))
         Assert.Equal(-1, search("11"))
     End Sub
 
