@@ -452,9 +452,11 @@ Public Class HackoMatic3
     Public Function CheckForRegistrySettings() As Boolean
         Dim had As Boolean = True
         Dim hklm As Microsoft.Win32.RegistryKey
-        hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
+        ' Reading needs no write access, which a user without administrator rights lacks.
+        hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
         Dim sna As Array
         sna = hklm.GetSubKeyNames
+        hklm.Close()
         ' The settings key is found by the product name under HKLM\Software, in any case.
         Dim sIdx As Integer = Array.FindIndex(CType(sna, String()), Function(n) String.Equals(n, System.Windows.Forms.Application.ProductName, StringComparison.OrdinalIgnoreCase))
         If sIdx < 0 Then had = False
@@ -464,7 +466,8 @@ Public Class HackoMatic3
         Dim hkcu As Microsoft.Win32.RegistryKey
         Try
             hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
-            hkcu.CreateSubKey(System.Windows.Forms.Application.ProductName.ToString)
+            hkcu.CreateSubKey(System.Windows.Forms.Application.ProductName.ToString).Close()
+            hkcu.Close()
             hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
             hkcu.SetValue("Left", 0)
             hkcu.SetValue("Top", 0)
@@ -483,8 +486,10 @@ Public Class HackoMatic3
     Public Sub GetRegistrySettings()
         Dim hkcu As Microsoft.Win32.RegistryKey
         Try
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
+            ' Opened read only, as in CheckForRegistrySettings.
+            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+            hkcu.Close()
+            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString)
             Me.Left = CInt(hkcu.GetValue("Left"))
             Me.Top = CInt(hkcu.GetValue("Top"))
             Me.Width = CInt(hkcu.GetValue("Width"))
