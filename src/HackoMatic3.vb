@@ -463,55 +463,55 @@ Public Class HackoMatic3
         Return had
     End Function
     Public Sub CreateInitialRegistry()
-        Dim hkcu As Microsoft.Win32.RegistryKey
+        Dim hklm As Microsoft.Win32.RegistryKey
         Try
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
-            hkcu.CreateSubKey(System.Windows.Forms.Application.ProductName.ToString).Close()
-            hkcu.Close()
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
-            hkcu.SetValue("Left", 0)
-            hkcu.SetValue("Top", 0)
-            hkcu.SetValue("Width", Me.Width)
-            hkcu.SetValue("Height", Me.Height)
-            hkcu.SetValue("Emulator Path", "")
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
+            hklm.CreateSubKey(System.Windows.Forms.Application.ProductName.ToString).Close()
+            hklm.Close()
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
+            hklm.SetValue("Left", 0)
+            hklm.SetValue("Top", 0)
+            hklm.SetValue("Width", Me.Width)
+            hklm.SetValue("Height", Me.Height)
+            hklm.SetValue("Emulator Path", "")
             ' BW starts as the string "True" and is later saved from a Boolean. CBool reads either
             ' form.
-            hkcu.SetValue("BW", "True")
-            hkcu.SetValue("Version", String.Format("Version {0}", My.Application.Info.Version.ToString))
-            hkcu.Close()
+            hklm.SetValue("BW", "True")
+            hklm.SetValue("Version", String.Format("Version {0}", My.Application.Info.Version.ToString))
+            hklm.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & "Try using regedit to remove HKLM\Software\" & Application.ProductName, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Public Sub GetRegistrySettings()
-        Dim hkcu As Microsoft.Win32.RegistryKey
+        Dim hklm As Microsoft.Win32.RegistryKey
         Try
             ' Opened read only, as in CheckForRegistrySettings.
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
-            hkcu.Close()
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString)
-            Me.Left = CInt(hkcu.GetValue("Left"))
-            Me.Top = CInt(hkcu.GetValue("Top"))
-            Me.Width = CInt(hkcu.GetValue("Width"))
-            Me.Height = CInt(hkcu.GetValue("Height"))
-            MenuEditBW.Checked = CBool(hkcu.GetValue("BW"))
-            EmuPath = CStr(hkcu.GetValue("Emulator Path"))
-            hkcu.Close()
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+            hklm.Close()
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString)
+            Me.Left = CInt(hklm.GetValue("Left"))
+            Me.Top = CInt(hklm.GetValue("Top"))
+            Me.Width = CInt(hklm.GetValue("Width"))
+            Me.Height = CInt(hklm.GetValue("Height"))
+            MenuEditBW.Checked = CBool(hklm.GetValue("BW"))
+            EmuPath = CStr(hklm.GetValue("Emulator Path"))
+            hklm.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & "Try using regedit to remove HKLM\Software\" & Application.ProductName, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Public Sub SaveRegistrySettings()
-        Dim hkcu As Microsoft.Win32.RegistryKey
+        Dim hklm As Microsoft.Win32.RegistryKey
         Try
-            hkcu = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
-            hkcu.SetValue("Left", Me.Left)
-            hkcu.SetValue("Top", Me.Top)
-            hkcu.SetValue("Width", Me.Width)
-            hkcu.SetValue("Height", Me.Height)
-            hkcu.SetValue("Emulator Path", EmuPath)
-            hkcu.SetValue("BW", MenuEditBW.Checked)
-            hkcu.Close()
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
+            hklm.SetValue("Left", Me.Left)
+            hklm.SetValue("Top", Me.Top)
+            hklm.SetValue("Width", Me.Width)
+            hklm.SetValue("Height", Me.Height)
+            hklm.SetValue("Emulator Path", EmuPath)
+            hklm.SetValue("BW", MenuEditBW.Checked)
+            hklm.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & "Try using regedit to remove HKLM\Software\" & Application.ProductName, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
