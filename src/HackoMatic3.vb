@@ -53,7 +53,7 @@ Public Class HackoMatic3
             CreateInitialRegistry()
         End If
         GetRegistrySettings()
-        Me.SetScrollState(1, True)
+        Me.SetScrollState(ScrollStateAutoScrolling, True)
         ' Mono sizes a menu text box by its text: the empty search box keeps its designed width.
         txtSearch.TextBox.MinimumSize = txtSearch.Size
         tvType = "NTSC"
@@ -65,7 +65,7 @@ Public Class HackoMatic3
     Private Sub MenuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileOpen.Click
         If OpenDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Larger files are rejected; the open file keeps its name, size and bytes.
-            If New FileInfo(OpenDialog.FileName).Length > 65536 Then
+            If New FileInfo(OpenDialog.FileName).Length > MaxFileSize Then
                 MessageBox.Show("File is too large!")
             Else
                 FileName = OpenDialog.FileName
