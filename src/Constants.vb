@@ -50,6 +50,6 @@ Module Constants
     ''' <summary>
     ''' Holds the simple assembly name only, without version or culture.
     ''' </summary>
-    Public CurrentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name.ToString
+    Public CurrentAssembly As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
 
 End Module

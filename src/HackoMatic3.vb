@@ -163,11 +163,10 @@ Public Class HackoMatic3
 
     Private Sub MenuEmuLaunch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEmuLaunch.Click
         If File.Exists(EmuPath) Then
-            Dim FName As String = FileName
             ' The working directory is set to the file's folder, and only the quoted file name is
             ' passed, so names with spaces reach the emulator intact. For example, C:\roms\a b.bin
             ' runs in "C:\roms\" with argument "a b.bin" in quotes.
-            Dim FileParts As Array = FName.Split("\"c)
+            Dim FileParts As String() = FileName.Split("\"c)
             Dim FileOnly As String = FileParts(UBound(FileParts, 1))
             Dim j As String = FileName.Replace(FileOnly, "")
             Dim myProcess As Process
@@ -218,11 +217,9 @@ Public Class HackoMatic3
 #Region "Rebuild the grid at every file open"
     Public Sub BuildGrid(ByVal totalbytes As Integer)
         If totalbytes < 1 Then Return
-        Dim CurrentRow As New DataGridViewRow
         Dim mydigit As Integer = 0
         Dim vbitcode As String = ""
         Dim hexcode As String = ""
-        Dim mycel(9) As String
         ' Cleared while the grid is filled, so the cell writes below don't run CellValueChanged
         ' for every row. It is set again when the grid is finished.
         b_loaded = False
@@ -273,7 +270,6 @@ Public Class HackoMatic3
                 ' digits, for example 10 becomes "A" and then "0A".
                 hexcode = Bin(mydigit).ToString("X")
                 If hexcode.Length = 1 Then hexcode = "0" & hexcode
-                cell = Nothing
             Next
             dgv.Item(8, Rowscan).Value = vbitcode
             dgv.Item(9, Rowscan).Value = hexcode
@@ -294,7 +290,7 @@ Public Class HackoMatic3
 #End Region
 
     Private Sub MenuSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuSearch.Click
-        Dim i As Integer = Search(txtSearch.Text.ToString)
+        Dim i As Integer = Search(txtSearch.Text)
         If i = -1 Then
             MessageBox.Show("End of file reached", "Searching...", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -384,7 +380,6 @@ Public Class HackoMatic3
     End Sub
     Private Sub dgv_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellValueChanged
         If Not b_loaded Then Return
-        Dim bytecount As Integer = 0
         Dim myArr(7) As Char
         Select Case e.ColumnIndex
             Case 8 'binary code change
@@ -412,20 +407,18 @@ Public Class HackoMatic3
         ' Column 8 is always eight characters here. The pixels, tags and the byte in Bin are all
         ' rebuilt from it, and the row index is the byte offset into Bin.
         myArr = dgv.Item(8, e.RowIndex).Value
-        bytecount = 0
         For mybit As Integer = 0 To 7 'all colums
-            If myArr(bytecount) = "1" Then
+            If myArr(mybit) = "1" Then
                 If MenuEditBW.Checked Then
-                    dgv.Item(bytecount, e.RowIndex).Style.BackColor = Color.Black
+                    dgv.Item(mybit, e.RowIndex).Style.BackColor = Color.Black
                 Else
-                    dgv.Item(bytecount, e.RowIndex).Style.BackColor = FunctionLibrary.GetColorfromCode(Integer.Parse(dgv.Item(9, e.RowIndex).Value, System.Globalization.NumberStyles.HexNumber), tvType)
+                    dgv.Item(mybit, e.RowIndex).Style.BackColor = FunctionLibrary.GetColorfromCode(Integer.Parse(dgv.Item(9, e.RowIndex).Value, System.Globalization.NumberStyles.HexNumber), tvType)
                 End If
-                dgv.Item(bytecount, e.RowIndex).Tag = "1"
+                dgv.Item(mybit, e.RowIndex).Tag = "1"
             Else
-                dgv.Item(bytecount, e.RowIndex).Style.BackColor = Color.White
-                dgv.Item(bytecount, e.RowIndex).Tag = "0"
+                dgv.Item(mybit, e.RowIndex).Style.BackColor = Color.White
+                dgv.Item(mybit, e.RowIndex).Tag = "0"
             End If
-            bytecount = bytecount + 1
         Next
         Bin(e.RowIndex) = Int32.Parse(dgv.Item(9, e.RowIndex).Value, System.Globalization.NumberStyles.HexNumber)
         b_loaded = True
@@ -454,11 +447,11 @@ Public Class HackoMatic3
         Dim hklm As Microsoft.Win32.RegistryKey
         ' Reading needs no write access, which a user without administrator rights lacks.
         hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
-        Dim sna As Array
-        sna = hklm.GetSubKeyNames
+        Dim subKeyNames As String()
+        subKeyNames = hklm.GetSubKeyNames
         hklm.Close()
         ' The settings key is found by the product name under HKLM\Software, in any case.
-        Dim sIdx As Integer = Array.FindIndex(CType(sna, String()), Function(n) String.Equals(n, System.Windows.Forms.Application.ProductName, StringComparison.OrdinalIgnoreCase))
+        Dim sIdx As Integer = Array.FindIndex(subKeyNames, Function(n) String.Equals(n, System.Windows.Forms.Application.ProductName, StringComparison.OrdinalIgnoreCase))
         If sIdx < 0 Then had = False
         Return had
     End Function
@@ -466,9 +459,9 @@ Public Class HackoMatic3
         Dim hklm As Microsoft.Win32.RegistryKey
         Try
             hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
-            hklm.CreateSubKey(System.Windows.Forms.Application.ProductName.ToString).Close()
+            hklm.CreateSubKey(System.Windows.Forms.Application.ProductName).Close()
             hklm.Close()
-            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName, True)
             hklm.SetValue("Left", 0)
             hklm.SetValue("Top", 0)
             hklm.SetValue("Width", Me.Width)
@@ -489,7 +482,7 @@ Public Class HackoMatic3
             ' Opened read only, as in CheckForRegistrySettings.
             hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
             hklm.Close()
-            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString)
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName)
             Me.Left = CInt(hklm.GetValue("Left"))
             Me.Top = CInt(hklm.GetValue("Top"))
             Me.Width = CInt(hklm.GetValue("Width"))
@@ -504,7 +497,7 @@ Public Class HackoMatic3
     Public Sub SaveRegistrySettings()
         Dim hklm As Microsoft.Win32.RegistryKey
         Try
-            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName.ToString, True)
+            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName, True)
             hklm.SetValue("Left", Me.Left)
             hklm.SetValue("Top", Me.Top)
             hklm.SetValue("Width", Me.Width)
