@@ -168,10 +168,10 @@ Public Class HackoMatic3
             ' runs in "C:\roms\" with argument "a b.bin" in quotes.
             Dim FileParts As String() = FileName.Split("\"c)
             Dim FileOnly As String = FileParts(UBound(FileParts, 1))
-            Dim j As String = FileName.Replace(FileOnly, "")
+            Dim FileFolder As String = FileName.Replace(FileOnly, "")
             Dim myProcess As Process
             myProcess = New Process
-            myProcess.StartInfo.WorkingDirectory = j
+            myProcess.StartInfo.WorkingDirectory = FileFolder
             myProcess.StartInfo.FileName = EmuPath
             myProcess.StartInfo.Arguments = """" & FileOnly & """"
             myProcess.Start()
@@ -337,8 +337,8 @@ Public Class HackoMatic3
         If e.ColumnIndex > -1 And e.ColumnIndex < 8 And e.RowIndex > -1 Then
             Dim myChar As String
             Dim myCode As String = ""
-            Dim cars(7) As Char
-            cars = dgv.Item(8, e.RowIndex).Value.ToString
+            Dim bits(7) As Char
+            bits = dgv.Item(8, e.RowIndex).Value.ToString
             ' Any colour other than white counts as a set bit, because colour mode paints set
             ' pixels with palette colours instead of black.
             If dgv.Item(e.ColumnIndex, e.RowIndex).Style.BackColor <> Color.White Then
@@ -348,9 +348,9 @@ Public Class HackoMatic3
                 dgv.Item(e.ColumnIndex, e.RowIndex).Style.BackColor = Color.Black 'User has clicked a cell. If white, make it black and change the bit to 1
                 myChar = "1"
             End If
-            cars(e.ColumnIndex) = CChar(myChar)
+            bits(e.ColumnIndex) = CChar(myChar)
             For x As Integer = 0 To 7
-                myCode = myCode & cars(x)
+                myCode = myCode & bits(x)
             Next
             ' Writing the bit code fires CellValueChanged. That handler recomputes the hex code,
             ' recolours the row for the B/W setting and stores the byte in Bin.
