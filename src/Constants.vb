@@ -35,9 +35,9 @@ Module Constants
     Public FileSize As Integer = -1
     Public FileName, FileCRC As String
     ''' <summary>
-    ''' An upper bound of 65536 gives 65537 bytes, one more than MaxFileSize.
+    ''' An upper bound of MaxFileSize gives one byte more than MaxFileSize.
     ''' </summary>
-    Public Bin(65536) As Byte
+    Public Bin(MaxFileSize) As Byte
     Public Readme As String
     Public EmuPath As String
     ''' <summary>
