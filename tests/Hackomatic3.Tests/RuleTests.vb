@@ -87,4 +87,13 @@ Public Class RuleTests
         Assert.Equal(New Byte() {3, 2, 1}, File.ReadAllBytes(FileName))
     End Sub
 
+    <Fact>
+    Public Sub AFileOneByteLongerThanTheGridGetsARowPerByte()
+        OpenFile(&H81)
+        Dim window = OpenFile(&H81, &H42)
+
+        Assert.Equal(2, window.dgv.Rows.Count)
+        Assert.Equal("42", window.dgv(9, 1).Value)
+    End Sub
+
 End Class

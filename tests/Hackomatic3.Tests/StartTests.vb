@@ -11,4 +11,20 @@ Public Class StartTests
         Assert.True(window.CheckForRegistrySettings())
     End Sub
 
+    <Fact>
+    Public Sub SettingsSavedByExitComeBackOnTheNextStart()
+        Dim window = MainWindow()
+        window.Location = New Point(100, 50)
+        window.MenuEditBW.Checked = False
+        EmuPath = "/opt/emulator/Emulator.exe"
+
+        window.MenuFileExit.PerformClick()
+        EmuPath = Nothing
+        window = MainWindow()
+
+        Assert.Equal(New Point(100, 50), window.Location)
+        Assert.False(window.MenuEditBW.Checked)
+        Assert.Equal("/opt/emulator/Emulator.exe", EmuPath)
+    End Sub
+
 End Class
