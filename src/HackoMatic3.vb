@@ -480,8 +480,6 @@ Public Class HackoMatic3
         Dim hklm As Microsoft.Win32.RegistryKey
         Try
             ' Opened read only, as in CheckForRegistrySettings.
-            hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
-            hklm.Close()
             hklm = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\" & System.Windows.Forms.Application.ProductName)
             Me.Left = CInt(hklm.GetValue("Left"))
             Me.Top = CInt(hklm.GetValue("Top"))
